@@ -166,7 +166,7 @@ Partial Public Class Form1
             If drDomain("Name") Is DBNull.Value = False Then
                 If drDomain("Name") <> "" Then
                     drNew("DomainName") = drDomain("Name").ToString.Trim
-                    If drDomain("Dir") Is DBNull.Value Or drDomain("Dir") = "" Then
+                    If drDomain("Dir") Is DBNull.Value OrElse drDomain("Dir") = "" Then
                         'Error.   What should we do here? 
                         drNew("Dir") = drDomain("Dir").ToString.Trim
                     Else
@@ -555,7 +555,7 @@ Partial Public Class Form1
         dtConn.Tables("Connections").PrimaryKey = KEY
 
         'Does Connections Exist.
-        If Not (DomainRow("IP") Is DBNull.Value Or DomainRow("IP") = "") Then
+        If Not (DomainRow("IP") Is DBNull.Value OrElse DomainRow("IP") = "") Then
             ' A result of 0 means the text was not a usable address, so that domain gets no
             ' connection. Contains works here only because IP was made the primary key just above.
             If IPtoInt32(CType(DomainRow("IP"), String)) <> 0 AndAlso dtConn.Tables("Connections").Rows.Contains(IPtoInt32(CType(DomainRow("IP"), String))) = False Then

@@ -16,15 +16,15 @@ Partial Public Class Form1
     End Structure
     
     ''' <summary>
-    ''' Writes every override address twice, first as a NoAuth rule and then as a NoOpenRelayCheck
-    ''' rule.
+    ''' Writes the smtpoverride addresses as NoAuth rules, then the orbsoverride addresses as
+    ''' NoOpenRelayCheck rules.
     ''' </summary>
     Sub SmtpOrbOverrides()
         Dim dtSmtpOverride As New DataTable
         Dim dtOrbs As New DataTable
         Dim dtGlobalBlocks As New DataTable
-        ' The counter runs on across both passes. Three source addresses get Sequence 0 to 2 in
-        ' the first pass and 3 to 5 in the second.
+        ' The counter runs on across both passes. Three smtpoverride addresses get Sequence 0 to 2,
+        ' and the orbsoverride addresses go on from 3.
         Dim intSequence As Integer = 0
         Dim Row As DataRow
         Dim Line As String
@@ -74,8 +74,8 @@ Partial Public Class Form1
             intSequence = intSequence + 1
         Next
 
-        ' These are the same addresses as the first pass. Only NoOpenRelayCheck and NoAuth differ.
-        For Each Row2 In dtSmtpOverride.Rows
+        ' The orbsoverride addresses. Only NoOpenRelayCheck and NoAuth differ from the first pass.
+        For Each Row2 In dtOrbs.Rows
             Line2 = CType(Row2.Item("IP"), String)
             Temparray2 = Line2.Split("."c)
             Dim drGlobalBlocks As DataRow
