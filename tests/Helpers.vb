@@ -120,6 +120,8 @@ Public Class ConvertWindow
         ' Mono scales the form: the designer's client area is 730 by 319.
         ScaleX = geometry("WIDTH") / 730
         ScaleY = geometry("HEIGHT") / 319
+        ' The window is mapped a moment before it takes clicks.
+        Thread.Sleep(1000)
     End Sub
 
     ' Clicks the middle of a control placed at this point of the designer's client area.
