@@ -88,4 +88,27 @@ Public Class ConvertTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ConvertsWithNTAuthentication()
+        Using server As New SqlServerStandIn(), kerberos As New KerberosStandIn()
+            Sql(Path.Combine(server.Folder, "MailMax4.db"), Tables4x &
+                "INSERT INTO DOMAIN VALUES ('one.com', 'd1', 10, '10.0.0.1', 100, 7, 0, 0);" &
+                "INSERT INTO USERS VALUES ('joe', 'pw1', 'Joe', 'Smith', 1000, 0, 0, 1, 7, 21, 1, 0, 0, 0);")
+            Using window As New ConvertWindow()
+                window.Click(108, 28)
+                ' The source is reached as 127.0.0.1, the destination as 127.0.0.1\MAILMAX5: each asks for its own service ticket.
+                window.Type(244, 98, "127.0.0.1")
+                window.Click(172, 132)
+                window.Type(244, 234, "MailMax4")
+                window.Click(548, 140)
+                window.Click(589, 275)
+                Assert.True(window.DismissMessagesUntilEnd(90), "the conversion did not end")
+            End Using
+
+            Assert.Equal({"1|one.com"}, server.Destination("SELECT ID, DomainName FROM Domains"))
+            Assert.Equal({"1|joe|1"}, server.Destination("SELECT ID, UserName, DomainID FROM Users"))
+            Assert.Equal({"MSSQLSvc/localhost", "MSSQLSvc/localhost:mailmax5"}, kerberos.ServiceTickets())
+        End Using
+    End Sub
+
 End Class

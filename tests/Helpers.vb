@@ -57,7 +57,12 @@ Module Helpers
     End Function
 
     Public Function Xdotool(ByVal ParamArray arguments As String()) As String
-        Dim start As New ProcessStartInfo("xdotool", String.Join(" ", arguments.Select(Function(a) """" & a & """")))
+        Return Run("xdotool", arguments)
+    End Function
+
+    ' Runs a command to its end and returns what it printed.
+    Public Function Run(ByVal command As String, ByVal ParamArray arguments As String()) As String
+        Dim start As New ProcessStartInfo(command, String.Join(" ", arguments.Select(Function(a) """" & a & """")))
         start.UseShellExecute = False
         start.RedirectStandardOutput = True
         Using tool As Process = Process.Start(start)
@@ -156,5 +161,34 @@ Public Class ConvertWindow
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not Program.HasExited Then Program.Kill()
+    End Sub
+End Class
+
+' The Kerberos stand-in's realm on a fresh folder, started through its script. Convert.exe, started
+' from this process meanwhile, signs in with the ticket that the script got.
+Public Class KerberosStandIn
+    Implements IDisposable
+    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+
+    Public Sub New()
+        Run("bash", Path.Combine(BinFolder, "Kerberos", "start.sh"), Folder)
+        Assert.True(File.Exists(Path.Combine(Folder, "ccache")), "the Kerberos stand-in did not start")
+        Environment.SetEnvironmentVariable("KRB5_CONFIG", Path.Combine(BinFolder, "Kerberos", "krb5.conf"))
+        Environment.SetEnvironmentVariable("KRB5CCNAME", Path.Combine(Folder, "ccache"))
+    End Sub
+
+    ' The SQL Server services that the ticket cache holds tickets for, as klist names them, less the realm.
+    Public Function ServiceTickets() As String()
+        Return Run("klist").Split(CChar(vbLf)).Select(Function(line) line.Split(" "c).Last()).Where(Function(name) name.StartsWith("MSSQLSvc/")).Select(Function(name) name.Split("@"c)(0)).Distinct().OrderBy(Function(name) name).ToArray()
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.SetEnvironmentVariable("KRB5_CONFIG", Nothing)
+        Environment.SetEnvironmentVariable("KRB5CCNAME", Nothing)
+        Using kdc As Process = Process.GetProcessById(CInt(File.ReadAllText(Path.Combine(Folder, "krb5kdc.pid"))))
+            kdc.Kill()
+            kdc.WaitForExit()
+        End Using
+        Directory.Delete(Folder, True)
     End Sub
 End Class
