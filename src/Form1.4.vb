@@ -344,8 +344,9 @@ Partial Public Class Form1
 
                                         If drUser("UserName").ToString.ToLower.Trim = "catchrest" Then
                                             'we need to update the domains table with the domainID
-                                            If drNewUser("ID") Is DBNull.Value Then
-                                                ' If the user insert failed or returned no ID,
+                                            If GoodRow = False OrElse drNewUser("ID") Is DBNull.Value Then
+                                                ' If the user insert failed (its row is removed,
+                                                ' so its ID is not read) or returned no ID,
                                                 ' CatchAll stays at 0.
                                                 drNew("CatchAll") = 0
                                             Else
@@ -439,6 +440,9 @@ Partial Public Class Form1
                             End If 'Is Not DBNull
                         Next 'Users row
 
+                        ' The domain row was added; a user, forward or alias that failed does
+                        ' not keep the domain's aliases out.
+                        GoodRow = True
                         ' DO DOMAIN ALIAS WHILE WEARE HERE
                         If GoodRow = True Then
                             For Each drDomainAlias In dsOrigin.Tables("DomainAlias").Rows
@@ -520,8 +524,8 @@ Partial Public Class Form1
             ' so a lookup hits only when the admin-list column value boxes as Int32.
             NewDomain = CType(Domainhash(drAdmin("DomainID")), Integer)
             NewUser = CType(UserHash(drAdmin("UserID")), Integer)
-            'only add the row if the domain exists.
-            If NewDomain <> 0 Or NewUser = 0 Then
+            'only add the row if both the domain and the user were migrated.
+            If NewDomain <> 0 And NewUser <> 0 Then
                 drNew("UserID") = NewUser
                 drNew("DomainID") = NewDomain
                 dtDestination.Rows.Add(drNew)

@@ -9,14 +9,15 @@ Public Class ConvertTests
         " ('three.com', 'd3', 5, NULL, 50, 3, 0, 0), (NULL, 'd4', 1, '10.0.0.9', 1, 4, 0, 0), ('five.com', 'd5', 1, '10.0.0.5', 1, 5, 0, 0);" &
         "INSERT INTO USERS VALUES ('joe', 'pw1', 'Joe', 'Smith', 1000, 0, 1, 1, 1, 11, 1, 500, 0, 0)," &
         " ('ann', 'pw2', NULL, NULL, NULL, 0, 0, 0, 1, 12, 0, 20, 1, 1), ('CatchRest', 'pw3', NULL, NULL, 0, 0, 0, 1, 2, 13, 0, 0, 0, 0)," &
-        " ('ghost', 'pw4', NULL, NULL, 0, 0, 0, 1, 4, 14, 0, 0, 0, 0), ('bob', 'pw5', 'Bob', NULL, 0, 0, 0, 1, 3, 15, 0, 0, NULL, 0);" &
+        " ('ghost', 'pw4', NULL, NULL, 0, 0, 0, 1, 4, 14, 0, 0, 0, 0), ('bob', 'pw5', 'Bob', NULL, 0, 0, 0, 1, 3, 15, 0, 0, NULL, 0)," &
+        " ('catchrest', 'pw6', NULL, NULL, 0, 0, 0, 1, 5, 16, 0, NULL, 1, 0);" &
         "INSERT INTO FORWARDS VALUES (11, 'joe@elsewhere.com'), (15, 'bob@elsewhere.com');" &
         "INSERT INTO USERALIAS VALUES (11, 'joey', 1), (12, 'annie', 1);" &
         "INSERT INTO DOMAINALIAS VALUES (1, 'one.net'), (2, 'one.net'), (3, 'three.net');" &
         "INSERT INTO SYSTEM VALUES ('mail.example.com');" &
         "INSERT INTO smtpoverride VALUES ('192.168.1.0'), ('172.16.0.5');" &
         "INSERT INTO orbsoverride VALUES ('10.1.1.1');" &
-        "INSERT INTO ADMINLIST VALUES (11, 1), (15, 3);"
+        "INSERT INTO ADMINLIST VALUES (11, 1), (15, 3), (99, 1), (14, 4);"
 
     <Fact>
     Public Sub CancelEndsTheProgram()
@@ -41,7 +42,8 @@ Public Class ConvertTests
             ' The domain without a name is skipped; a NULL Dir becomes empty; two.com's catch-all is CatchRest.
             Assert.Equal({"1|one.com|d1|10|100|0", "2|two.com||0|0|3", "3|three.com|d3|5|50|0", "4|five.com|d5|1|1|0"},
                          server.Destination("SELECT ID, DomainName, Dir, AccountLimit, DefaultDiskLimit, CatchAll FROM Domains ORDER BY ID"))
-            ' StoreToDisk 1 keeps mail; maxkbtype 0 is kilobytes, 1 a message count; ghost's domain was skipped.
+            ' StoreToDisk 1 keeps mail; maxkbtype 0 is kilobytes, 1 a message count; ghost's domain was skipped;
+            ' five.com's catchrest, with no maxkb for its message count, is refused and leaves CatchAll at 0.
             Assert.Equal({"1|joe|1|1000|1|0|1|0|512000|0", "2|ann|1|0|0|1|0|1|0|20", "3|CatchRest|2|0|0|0|0|0|0|0", "4|bob|3|0|0|0|0|0|0|0"},
                          server.Destination("SELECT ID, UserName, DomainID, DiskLimit, RemoteAdminFlag, DiscardMailFlag, ForwardMailFlag, OverrideAuthFlag, SendLimitBytes, SendLimitMessages FROM Users ORDER BY ID"))
             Assert.Equal({"1|joe@elsewhere.com", "4|bob@elsewhere.com"}, server.Destination("SELECT UserID, EmailAddr FROM Forwards ORDER BY UserID"))
@@ -57,6 +59,7 @@ Public Class ConvertTests
             ' smtpoverride as NoAuth rules, then orbsoverride as NoOpenRelayCheck rules; a .0 address covers 0-255.
             Assert.Equal({"0|192|168|1|0|255|0|1", "1|172|16|0|5|5|0|1", "2|10|1|1|1|1|1|0"},
                          server.Destination("SELECT Sequence, IP1Lo, IP2Lo, IP3Lo, IP4Lo, IP4Hi, NoOpenRelayCheck, NoAuth FROM GlobalBlocks WHERE IP1Lo = IP1Hi AND IP2Lo = IP2Hi AND IP3Lo = IP3Hi ORDER BY Sequence"))
+            ' An admin whose user, or whose user and domain, were not converted is left out.
             Assert.Equal({"1|1", "4|3"}, server.Destination("SELECT UserID, DomainID FROM AdminList ORDER BY UserID"))
         End Using
     End Sub
