@@ -10,7 +10,6 @@ Partial Public Class Form1
         'Check for Errors
         'Build Database Connections 
         'Loop through the original and add & convert records if possible.
-        Dim NTauth As Boolean = True
         If radioSQL.Checked Then
             ' Only host and database name are required here. User name and password may be left
             ' empty.
@@ -19,15 +18,13 @@ Partial Public Class Form1
                 Exit Sub
             End If
             'Are we using NT Auth
-            If CheckBoxNTAuth.Checked = NTauth Then
-                ' NTauth is always True, so these comparisons just test whether each box is
-                ' checked.
+            If CheckBoxNTAuth.Checked Then
                 BuildSourceSQLConnectStringNT()
             Else
                 BuildSourceSQLConnectString()
             End If
             'AreWe using NT Auth
-            If CheckBoxNTAuthDest.Checked = NTauth Then
+            If CheckBoxNTAuthDest.Checked Then
                 BuildDestSQLConnectStringNT()
             Else
                 BuildDestSQLConnectString()
@@ -51,7 +48,7 @@ Partial Public Class Form1
 
             'Source should already be ready, buit the destination Database.
             'Are we using NT Auth
-            If CheckBoxNTAuthDest.Checked = NTauth Then
+            If CheckBoxNTAuthDest.Checked Then
                 BuildDestSQLConnectStringNT()
             Else
                 BuildDestSQLConnectString()
@@ -114,10 +111,8 @@ Partial Public Class Form1
     'Here's where the conversion meet happens.
     Public Sub DoConvert()
         'Declare variables to work with.
-        Dim dr As DataRow
         Dim dsOrigin As New DataSet()
         Dim dsDestination As New DataSet
-        Dim rowCounter As Int32
         Dim drForward As DataRow, drUserAlias As DataRow, drDomainAlias As DataRow
         Dim NewDomainID As Integer, NewUserID As Integer, OldDomainID As Integer
 
@@ -227,7 +222,7 @@ Partial Public Class Form1
                         ' on the row just added being last, and on the insert writing the
                         ' generated ID back into that row. It is read only after a successful
                         ' update, because a failed row has already been removed.
-                        NewDomainID = CType(CType(dsDestination.Tables("Domains").Rows(dsDestination.Tables("Domains").Rows.Count - 1), DataRow)("ID"), Int32)
+                        NewDomainID = CType(dsDestination.Tables("Domains").Rows(dsDestination.Tables("Domains").Rows.Count - 1)("ID"), Int32)
                         ' Connections are set up once the new domain ID is known and before the
                         ' domain's users.
                         ConvertIPs(drDomain, dsOrigin.Tables("Domain"), NewDomainID)
@@ -363,7 +358,7 @@ Partial Public Class Form1
                                         ' IF GOOD ROW   ********************************************************
                                         If GoodRow = True Then
                                             'Get the new UserID.
-                                            NewUserID = CType(CType(dsDestination.Tables("Users").Rows(dsDestination.Tables("Users").Rows.Count - 1), DataRow)("ID"), Int32)
+                                            NewUserID = CType(dsDestination.Tables("Users").Rows(dsDestination.Tables("Users").Rows.Count - 1)("ID"), Int32)
 
                                             'Here we need to store the two values to a key value of domains.
                                             Dim use As New UserIds
@@ -518,7 +513,6 @@ Partial Public Class Form1
         NewUser = 0
 
         For Each drAdmin In dtOrigin.Rows
-            drNew = Nothing
             drNew = dtDestination.NewRow()
             ' A missing key returns Nothing, which converts to 0. The keys were stored as Int32,
             ' so a lookup hits only when the admin-list column value boxes as Int32.
@@ -548,7 +542,6 @@ Partial Public Class Form1
         Dim dtConn As New DataSet
         Dim KEY(0) As DataColumn
         Dim dtSystem As New DataSet
-        Dim KeyS(0) As DataColumn
         Dim GoodIP As Boolean = True
 
         ' Connections is filled again on every call. A connection written for an earlier domain is
@@ -612,8 +605,8 @@ Partial Public Class Form1
     End Sub
 
     Public Function IPtoInt32(ByVal IP As String) As Integer
-        Dim IpParts As String() = IP.Split(CType(".", Char))
-        Dim actPrefix As String, actIp(3) As Byte
+        Dim IpParts As String() = IP.Split("."c)
+        Dim actIp(3) As Byte
         Dim hexString As String
         Try
 
@@ -629,13 +622,12 @@ Partial Public Class Form1
                         actIp(1).ToString("x2") & _
                         actIp(2).ToString("x2") & _
                         actIp(3).ToString("x2")
-            actPrefix = hexString
         Catch
             Return 0
         End Try
         Try
             ' Convert the hex string to a number
-            Return CType(Val(actPrefix), Int32)
+            Return CType(Val(hexString), Int32)
         Catch
             Return 0
         End Try

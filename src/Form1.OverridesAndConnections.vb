@@ -115,8 +115,7 @@ Partial Public Class Form1
     ''' disabled.
     ''' </summary>
     Private Sub CheckBoxNTAuth_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxNTAuth.CheckedChanged
-        Dim Checked As Boolean = True
-        If CheckBoxNTAuth.Checked = Checked Then
+        If CheckBoxNTAuth.Checked Then
             txtSAPass.Enabled = False
             txtUserName.Enabled = False
         Else
@@ -128,8 +127,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub CheckBoxNTAuthDest_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxNTAuthDest.CheckedChanged
-        Dim Checked As Boolean = True
-        If CheckBoxNTAuthDest.Checked = Checked Then
+        If CheckBoxNTAuthDest.Checked Then
             txtDestUserName.Enabled = False
             txtLocalPassword.Enabled = False
         Else
