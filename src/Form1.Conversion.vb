@@ -539,26 +539,26 @@ Partial Public Class Form1
         ' If the IP doesnt exist in the connections table it is added.
         ' If more than one domain has the address, the default domain ID is 0; otherwise it is the new domain ID.
 
-        Dim dtConn As New DataSet
+        Dim dsConnections As New DataSet
         Dim KEY(0) As DataColumn
-        Dim dtSystem As New DataSet
-        Dim GoodIP As Boolean = True
+        Dim dsSystem As New DataSet
+        Dim SharedIP As Boolean = True
 
         ' Connections is filled again on every call. A connection written for an earlier domain is
         ' therefore found here, and the same IP is not added twice.
-        daConnectionsDestination.Fill(dtConn)
-        daSystemOrigin.Fill(dtSystem)
-        KEY(0) = dtConn.Tables("Connections").Columns("IP")
-        dtConn.Tables("Connections").PrimaryKey = KEY
+        daConnectionsDestination.Fill(dsConnections)
+        daSystemOrigin.Fill(dsSystem)
+        KEY(0) = dsConnections.Tables("Connections").Columns("IP")
+        dsConnections.Tables("Connections").PrimaryKey = KEY
 
         'Does Connections Exist.
         If Not (DomainRow("IP") Is DBNull.Value OrElse DomainRow("IP") = "") Then
             ' A result of 0 means the text was not a usable address, so that domain gets no
             ' connection. Contains works here only because IP was made the primary key just above.
-            If IPtoInt32(CType(DomainRow("IP"), String)) <> 0 AndAlso dtConn.Tables("Connections").Rows.Contains(IPtoInt32(CType(DomainRow("IP"), String))) = False Then
+            If IPtoInt32(CType(DomainRow("IP"), String)) <> 0 AndAlso dsConnections.Tables("Connections").Rows.Contains(IPtoInt32(CType(DomainRow("IP"), String))) = False Then
                 Dim StringIPAddr As String
                 'Query original table to see if this domains IP has been added before or to make sure we did it correctly.
-                GoodIP = False
+                SharedIP = False
                 StringIPAddr = DomainRow("IP").ToString.Trim
                 'Search Original Domainss Table to see if we find any matcheds
                 For Each dr As DataRow In Domains.Rows
@@ -567,40 +567,40 @@ Partial Public Class Form1
                     ' shared address gets DefaultDomainID 0 and the System host name instead of
                     ' this domain's name and ID.
                     If Not dr.Equals(DomainRow) AndAlso dr("IP").ToString = StringIPAddr Then
-                        GoodIP = True
+                        SharedIP = True
                     End If
                 Next
-                If GoodIP = True Then
-                    Dim drNewConn As DataRow = dtConn.Tables("Connections").NewRow
+                If SharedIP = True Then
+                    Dim drNewConn As DataRow = dsConnections.Tables("Connections").NewRow
                     drNewConn("IP") = IPtoInt32(CType(DomainRow("IP"), String))
                     Try
                         ' Row 0 of the System table supplies the host. If the table, row or column
                         ' is missing, the exception falls through to the fixed name.
-                        drNewConn("DisplayDomain") = dtSystem.Tables("System").Rows(0)("Host")
+                        drNewConn("DisplayDomain") = dsSystem.Tables("System").Rows(0)("Host")
                     Catch
                         drNewConn("DisplayDomain") = "defaultHostName.com"
                     End Try
                     drNewConn("DefaultDomainID") = 0
-                    dtConn.Tables("Connections").Rows.Add(drNewConn)
+                    dsConnections.Tables("Connections").Rows.Add(drNewConn)
                     ' Written at once so that the next call, which fills Connections again, sees
                     ' this address.
-                    daConnectionsDestination.Update(dtConn)
+                    daConnectionsDestination.Update(dsConnections)
                     AddServicePorts(IPtoInt32(CType(DomainRow("IP"), String)))
-                    GoodIP = False
+                    SharedIP = False
                 Else
-                    Dim drNewConn As DataRow = dtConn.Tables("Connections").NewRow
+                    Dim drNewConn As DataRow = dsConnections.Tables("Connections").NewRow
                     drNewConn("IP") = IPtoInt32(CType(DomainRow("IP"), String))
                     drNewConn("DisplayDomain") = DomainRow("Name")
                     drNewConn("DefaultDomainID") = NewDomainID
-                    dtConn.Tables("Connections").Rows.Add(drNewConn)
-                    daConnectionsDestination.Update(dtConn)
+                    dsConnections.Tables("Connections").Rows.Add(drNewConn)
+                    daConnectionsDestination.Update(dsConnections)
                     AddServicePorts(IPtoInt32(CType(DomainRow("IP"), String)))
-                    GoodIP = False
+                    SharedIP = False
                 End If
             End If
         End If
-        dtConn = Nothing
-        dtSystem = Nothing
+        dsConnections = Nothing
+        dsSystem = Nothing
 
     End Sub
 
@@ -634,16 +634,16 @@ Partial Public Class Form1
     End Function
 
     Public Sub AddServicePorts(ByVal IP As Int32)
-        Dim dtOrigin As New DataTable
+        Dim dtServicePorts As New DataTable
         Dim dtrSmtp As DataRow
         Dim dtrPop3 As DataRow
         Dim dtrImap As DataRow
         ' Fill gives the empty table its columns from the destination. Only the three rows added
         ' below are new, so Update inserts just those.
-        daServicePortsDestination.Fill(dtOrigin)
-        dtrSmtp = dtOrigin.NewRow
-        dtrPop3 = dtOrigin.NewRow
-        dtrImap = dtOrigin.NewRow
+        daServicePortsDestination.Fill(dtServicePorts)
+        dtrSmtp = dtServicePorts.NewRow
+        dtrPop3 = dtServicePorts.NewRow
+        dtrImap = dtServicePorts.NewRow
         'Add smtp
 
         dtrSmtp("IP") = IP
@@ -671,11 +671,11 @@ Partial Public Class Form1
         dtrImap("HighWaterMark") = 200
         dtrImap("StepRate") = 10
 
-        dtOrigin.Rows.Add(dtrSmtp)
-        dtOrigin.Rows.Add(dtrPop3)
-        dtOrigin.Rows.Add(dtrImap)
+        dtServicePorts.Rows.Add(dtrSmtp)
+        dtServicePorts.Rows.Add(dtrPop3)
+        dtServicePorts.Rows.Add(dtrImap)
         ' Not caught here or in ConvertIPs, so an error reaches DoConvert.
-        daServicePortsDestination.Update(dtOrigin)
+        daServicePortsDestination.Update(dtServicePorts)
 
     End Sub
 
